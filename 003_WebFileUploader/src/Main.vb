@@ -1,0 +1,138 @@
+Imports System.Net
+Imports System.Text
+
+Public Class Main
+
+    ''' <summary>
+    ''' Windows Forms dialogs such as the file picker need a single-threaded apartment.
+    ''' </summary>
+    <STAThread()> _
+    Public Shared Sub StartApplication()
+        Application.Run(New Main())
+    End Sub
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Dim FileDirectory As String = ""
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Checking HTTP here fires its CheckedChanged handler, so the user ID and password boxes
+        ' start disabled.
+        TransferViaHTTP.Checked = True
+    End Sub
+
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
+        If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            txtFileName.Text = OpenFileDialog1.FileName
+        End If
+    End Sub
+
+    Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
+        Dim s As String = txtUploadLocation.Text
+        Dim NewLocation As String
+        Dim file As String = txtFileName.Text
+        Dim responseArray() As Byte
+
+
+        '' VALIDATE
+        If Not s = "" And Not file = "" Then
+            ' An empty message removes icons left from an earlier failed attempt.
+            ErrorProvider1.SetError(txtFileName, "")
+            ErrorProvider2.SetError(txtUploadLocation, "")
+
+            ' UPLOAD VIA HTTP
+            If TransferViaHTTP.Checked = True Then
+                '' POST File via HTTP Protocol
+                Try
+
+                    NewLocation = s.ToUpper
+                    Dim ftpClient As System.Net.WebClient = New System.Net.WebClient()
+
+                    ' UploadFile posts the file as multipart form data and blocks the form until
+                    ' the server answers.
+                    responseArray = ftpClient.UploadFile(NewLocation, "POST", file)
+
+                    lblStatus.Text = System.Text.Encoding.ASCII.GetString(responseArray)
+                Catch ex As Exception
+                    lblStatus.Text = "ERROR UPLOADING FILE VIA HTTP(POST)" & vbCrLf & ex.Message
+                    lblStatus.ForeColor = Color.Red
+                End Try
+
+            Else
+                '' UPLOAD VIA FTP
+                NewLocation = s.ToUpper
+                Dim userid As String = txtUserID.Text
+                Dim pass As String = txtPassword.Text
+
+                Dim intInternet As Integer
+                Dim intHFTP As Integer
+                Dim Success As Integer
+                Try
+                    Dim objftp As New ftp
+
+
+                    '***************************************************
+                    ' Begin the Internet session:
+                    intInternet = ftp.Open("WebClientFtpTransfer", 0, Nothing, Nothing, 0)
+                    If intInternet = 0 Then Throw New Exception("COuld Not Connect to the Internet")
+
+                    ' Port 21 is the standard FTP port. The target goes in as a server name, so it
+                    ' must be a host name, not a URL.
+                    intHFTP = ftp.Connect(intInternet, NewLocation, 21, userid, pass, 1, 0, 0)
+                    If intHFTP = 0 Then Throw New Exception("Could Not Connect to the FTP Server: " & NewLocation)
+
+                    ' The local path is also the remote name. CInt turns True into -1 and False
+                    ' into 0.
+                    Success = CInt(ftp.PutFile(intHFTP, file, file, 0, 0))
+
+                Catch ex As Exception
+                    lblStatus.Text = "ERROR UPLOADING FILE VIA FTP" & vbCrLf & ex.Message
+                    lblStatus.ForeColor = Color.Red
+                End Try
+
+
+                ' Kept after the Try so the session handle is released whether or not the upload
+                ' throws.
+                ftp.CloseConnection(intInternet)
+
+
+            End If
+
+
+        Else
+            If file = "" Then
+                ErrorProvider1.SetError(txtFileName, "File Name Required")
+            End If
+
+            If s = "" Then
+                ErrorProvider2.SetError(txtUploadLocation, "Upload Location Required")
+            End If
+        End If
+    End Sub
+
+    Private Sub TransferViaFTP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferViaFTP.CheckedChanged
+        EnableFTPTransfer()
+    End Sub
+
+    Private Sub TransferViaHTTP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferViaHTTP.CheckedChanged
+        EnableHTTPTransfer()
+    End Sub
+
+    Private Function EnableHTTPTransfer()
+        txtUserID.Enabled = False
+        txtPassword.Enabled = False
+    End Function
+
+    Private Function EnableFTPTransfer()
+        txtUserID.Enabled = True
+        txtPassword.Enabled = True
+    End Function
+
+End Class
