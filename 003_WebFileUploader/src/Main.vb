@@ -80,7 +80,7 @@ Public Class Main
 
                     '***************************************************
                     ' Begin the Internet session:
-                    intInternet = ftp.Open("WebClientFtpTransfer", 0, Nothing, Nothing, 0)
+                    intInternet = ftp.Open("WebClientFtpTransfer", 0, "", "", 0)
                     If intInternet = 0 Then Throw New Exception("COuld Not Connect to the Internet")
 
                     ' Port 21 is the standard FTP port. The target goes in as a server name, so it
