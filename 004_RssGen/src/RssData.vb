@@ -89,7 +89,7 @@ Public Class RssItem
                                                 Indent + 1))
         End If
         If PubDate.Trim.Length > 0 Then
-            sb.Append(RssXml.WriteElement("pubdate", PubDate.Trim, _
+            sb.Append(RssXml.WriteElement("pubDate", PubDate.Trim, _
                                                 Indent + 1))
         End If
         If Guid.Trim.Length > 0 Then

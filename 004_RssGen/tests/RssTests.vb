@@ -17,6 +17,7 @@ Public Class RssTests
         Dim feed As New Rss(feedFile, "Tester", "http://feed.example/", "A test feed")
         Dim first As RssItem = feed.AddItem("First", "http://feed.example/1")
         first.Author = "Ann"
+        first.PubDate = "Tue, 15 Dec 2026 12:00:00 GMT"
         feed.AddItem("Fish & <chips>")
 
         Assert.True(feed.SaveRss())
@@ -33,6 +34,7 @@ Public Class RssTests
         Assert.Equal("First", items(1).<title>.Value)
         Assert.Equal("http://feed.example/1", items(1).<link>.Value)
         Assert.Equal("Ann", items(1).<author>.Value)
+        Assert.Equal("Tue, 15 Dec 2026 12:00:00 GMT", items(1).<pubDate>.Value)
     End Sub
 
     <Fact>
