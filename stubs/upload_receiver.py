@@ -2,9 +2,10 @@
 """Stand-in for the web server that receives WebFileUploader's HTTP uploads.
 
 Usage: upload_receiver.py PORT FOLDER
-Listens on 127.0.0.1:PORT. A multipart/form-data POST on any path has its file part saved
+Listens on 127.0.0.1:PORT. A multipart/form-data POST to /upload has its file part saved
 under the file's own name in FOLDER; the answer is 200 in plain text naming the file and the
-bytes saved. A request with no file part gets 400.
+bytes saved. A request with no file part gets 400, and one to another path, 404 (paths are
+case-sensitive, as on most web servers).
 """
 import os
 import sys
@@ -18,6 +19,8 @@ class UploadHandler(BaseHTTPRequestHandler):
 
     def do_POST(self):
         body = self.rfile.read(int(self.headers.get("Content-Length", 0)))
+        if self.path != "/upload":
+            return self.answer(404, "No such path: %s" % self.path)
         head = b"Content-Type: " + self.headers.get("Content-Type", "").encode("latin-1") + b"\r\n\r\n"
         message = BytesParser(policy=HTTP).parsebytes(head + body)
         for part in message.iter_parts() if message.is_multipart() else []:

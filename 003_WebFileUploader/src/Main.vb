@@ -52,14 +52,16 @@ Public Class Main
                 '' POST File via HTTP Protocol
                 Try
 
-                    NewLocation = s.ToUpper
-                    Dim ftpClient As System.Net.WebClient = New System.Net.WebClient()
+                    NewLocation = s
+                    Using ftpClient As System.Net.WebClient = New System.Net.WebClient()
 
-                    ' UploadFile posts the file as multipart form data and blocks the form until
-                    ' the server answers.
-                    responseArray = ftpClient.UploadFile(NewLocation, "POST", file)
+                        ' UploadFile posts the file as multipart form data and blocks the form until
+                        ' the server answers.
+                        responseArray = ftpClient.UploadFile(NewLocation, "POST", file)
+                    End Using
 
-                    lblStatus.Text = System.Text.Encoding.ASCII.GetString(responseArray)
+                    lblStatus.Text = System.Text.Encoding.UTF8.GetString(responseArray)
+                    lblStatus.ResetForeColor()
                 Catch ex As Exception
                     lblStatus.Text = "ERROR UPLOADING FILE VIA HTTP(POST)" & vbCrLf & ex.Message
                     lblStatus.ForeColor = Color.Red
