@@ -73,8 +73,8 @@ Public Class Main
                 Dim userid As String = txtUserID.Text
                 Dim pass As String = txtPassword.Text
 
-                Dim intInternet As Integer
-                Dim intHFTP As Integer
+                Dim intInternet As IntPtr
+                Dim intHFTP As IntPtr
                 Dim Success As Integer
                 Try
                     Dim objftp As New ftp
@@ -90,9 +90,10 @@ Public Class Main
                     intHFTP = ftp.Connect(intInternet, NewLocation, 21, userid, pass, 1, 0, 0)
                     If intHFTP = 0 Then Throw New Exception("Could Not Connect to the FTP Server: " & NewLocation)
 
-                    ' The local path is also the remote name. CInt turns True into -1 and False
-                    ' into 0.
-                    Success = CInt(ftp.PutFile(intHFTP, file, file, 0, 0))
+                    ' The local file's name, without its folder, is the remote name. CInt turns
+                    ' True into -1 and False into 0.
+                    Success = CInt(ftp.PutFile(intHFTP, file, IO.Path.GetFileName(file), 0, 0))
+                    If Success = 0 Then Throw New Exception("Could Not Upload the File: " & file)
 
                 Catch ex As Exception
                     lblStatus.Text = "ERROR UPLOADING FILE VIA FTP" & vbCrLf & ex.Message

@@ -1,9 +1,11 @@
 /*
  * Stand-in for Windows' WININET.DLL, so that WebFileUploader's FTP upload (ftp.vb) runs under
  * Mono. It holds only the four calls that Main.vb makes, each doing the real work over libcurl.
- * Handles are small integers above 0 (a slot in the table below plus one); 0 means failure.
+ * Handles are pointer-sized, as in WinINet, and hold small integers above 0 (a slot in the table
+ * below plus one); 0 means failure.
  */
 #include <curl/curl.h>
+#include <stdint.h>
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -33,7 +35,7 @@ static int new_handle(int session)
 }
 
 /* The handle h when it is in use and is a session (want_session) or a connection. */
-static struct handle *find(int h, int want_session)
+static struct handle *find(intptr_t h, int want_session)
 {
     if (h < 1 || h > MAX_HANDLES || !handles[h - 1].used)
         return NULL;
@@ -50,7 +52,7 @@ static void release(struct handle *item)
     memset(item, 0, sizeof *item);
 }
 
-int InternetOpenA(const char *agent, int access_type, const char *proxy, const char *proxy_bypass, int flags)
+intptr_t InternetOpenA(const char *agent, int access_type, const char *proxy, const char *proxy_bypass, int flags)
 {
     static int started;
     if (!started) {
@@ -62,8 +64,8 @@ int InternetOpenA(const char *agent, int access_type, const char *proxy, const c
 }
 
 /* Connects to server:port and logs in with user and password; 0 when either fails. */
-int InternetConnectA(int session, const char *server, int port, const char *user, const char *password,
-                     int service, int flags, int context)
+intptr_t InternetConnectA(intptr_t session, const char *server, int port, const char *user, const char *password,
+                          int service, int flags, int context)
 {
     if (!find(session, 1) || !server)
         return 0;
@@ -96,7 +98,7 @@ int InternetConnectA(int session, const char *server, int port, const char *user
 }
 
 /* Stores local_file on the server under remote_file, as given; nonzero on success. */
-int FtpPutFileA(int connection, const char *local_file, const char *remote_file, int flags, int context)
+int FtpPutFileA(intptr_t connection, const char *local_file, const char *remote_file, int flags, int context)
 {
     struct handle *item = find(connection, 0);
     if (!item || !local_file || !remote_file || !*remote_file)
@@ -128,7 +130,7 @@ int FtpPutFileA(int connection, const char *local_file, const char *remote_file,
 }
 
 /* Closes a connection, or a session with every connection opened under it. */
-int InternetCloseHandle(int h)
+int InternetCloseHandle(intptr_t h)
 {
     if (h < 1 || h > MAX_HANDLES || !handles[h - 1].used)
         return 0;
