@@ -108,12 +108,13 @@ Partial Public Class frmTest
         'Save the rss feed
 
         Dim bResults As Boolean
+        Dim sFileName As String = txtFileName.Text
 
         ' With no feed yet, bResults keeps its default False and the message reports failure
-        ' without writing any file.
-        If Not moRSS Is Nothing Then bResults = moRSS.SaveRss()
+        ' without writing any file. A feed is saved under the file name it was built with.
+        If Not moRSS Is Nothing Then bResults = moRSS.SaveRss() : sFileName = moRSS.FileName
 
-        MsgBox("File: " & txtFileName.Text & " creation status: " & bResults.ToString)
+        MsgBox("File: " & sFileName & " creation status: " & bResults.ToString)
 
     End Sub
 End Class

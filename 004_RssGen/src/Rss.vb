@@ -99,8 +99,9 @@ Public Class Rss
     Public Function SaveRss() As Boolean
         If m_sFileName.Length > 0 And ItemCount > 0 Then
             ' The folder is never created. A bare file name gives an empty folder name, which
-            ' never exists, so nothing is saved.
-            If IO.Directory.Exists(IO.Path.GetDirectoryName(m_sFileName)) Then
+            ' stands for the current folder.
+            Dim sFolder As String = IO.Path.GetDirectoryName(m_sFileName)
+            If sFolder = "" OrElse IO.Directory.Exists(sFolder) Then
                 If WriteFile(msRSSHeader & msRSSChannel & _
                                  OutputItems() & msRSSFooter) Then
                     ' These calls are compiled only in debug builds, and they render the items
