@@ -44,7 +44,7 @@ Public Class Rss
         msRSSHeader = mksXmlHeader & vbCrLf & mksRssHeader
         msRSSChannel = MakeChannel()
         ' Closes the channel that MakeChannel leaves open.
-        msRSSFooter = vbCrLf & vbTab & "</channel>" & vbCrLf & "</rss>"
+        msRSSFooter = vbCrLf & vbTab & mksChannelClose & vbCrLf & mksRssClose
 
     End Sub
 
