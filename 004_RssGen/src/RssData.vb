@@ -8,8 +8,8 @@ Friend Module RssXml
     Public Function WriteElement(ByVal Element As String, ByVal Indent As Integer) As String
         ' The capacity is only a starting size, and the builder grows past it for deep
         ' indents.
-        Dim icalc As Integer = Element.Trim.Length + 20
-        Dim sb As New StringBuilder(icalc)
+        Dim iCapacity As Integer = Element.Trim.Length + 20
+        Dim sb As New StringBuilder(iCapacity)
         ' vbCrLf is two characters, so padding to Indent + 2 adds Indent tabs. For example,
         ' Indent 2 gives CR LF followed by two tabs.
         sb.Append(vbCrLf.PadRight(Indent + 2, Microsoft.VisualBasic.ControlChars.Tab))
@@ -20,9 +20,9 @@ Friend Module RssXml
     Public Function WriteElement(ByVal Element As String, _
                                     ByVal ElementValue As String, _
                                     ByVal Indent As Integer) As String
-        Dim icalc As Integer = Element.Trim.Length + _
+        Dim iCapacity As Integer = Element.Trim.Length + _
                                     ElementValue.Trim.Length + 20
-        Dim sb As New StringBuilder(icalc)
+        Dim sb As New StringBuilder(iCapacity)
         sb.Append(vbCrLf.PadRight(Indent + 2, Microsoft.VisualBasic.ControlChars.Tab))
         sb.Append("<").Append(Element).Append(">")
         ' Only the value is escaped; element names are written as given.
