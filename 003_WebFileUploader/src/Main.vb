@@ -53,11 +53,11 @@ Public Class Main
                 Try
 
                     NewLocation = s
-                    Using ftpClient As System.Net.WebClient = New System.Net.WebClient()
+                    Using webClient As System.Net.WebClient = New System.Net.WebClient()
 
                         ' UploadFile posts the file as multipart form data and blocks the form until
                         ' the server answers.
-                        responseArray = ftpClient.UploadFile(NewLocation, "POST", file)
+                        responseArray = webClient.UploadFile(NewLocation, "POST", file)
                     End Using
 
                     lblStatus.Text = System.Text.Encoding.UTF8.GetString(responseArray)
