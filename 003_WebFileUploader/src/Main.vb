@@ -77,7 +77,6 @@ Public Class Main
                 Dim intHFTP As IntPtr
                 Dim Success As Integer
                 Try
-                    Dim objftp As New ftp
 
 
                     '***************************************************
