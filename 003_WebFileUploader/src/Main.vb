@@ -73,25 +73,25 @@ Public Class Main
                 Dim userid As String = txtUserID.Text
                 Dim pass As String = txtPassword.Text
 
-                Dim intInternet As IntPtr
-                Dim intHFTP As IntPtr
+                Dim hInternetSession As IntPtr
+                Dim hFtpSession As IntPtr
                 Dim Success As Integer
                 Try
 
 
                     '***************************************************
                     ' Begin the Internet session:
-                    intInternet = ftp.Open("WebClientFtpTransfer", 0, "", "", 0)
-                    If intInternet = 0 Then Throw New Exception("COuld Not Connect to the Internet")
+                    hInternetSession = ftp.Open("WebClientFtpTransfer", 0, "", "", 0)
+                    If hInternetSession = 0 Then Throw New Exception("COuld Not Connect to the Internet")
 
                     ' Port 21 is the standard FTP port. The target goes in as a server name, so it
                     ' must be a host name, not a URL.
-                    intHFTP = ftp.Connect(intInternet, NewLocation, 21, userid, pass, 1, 0, 0)
-                    If intHFTP = 0 Then Throw New Exception("Could Not Connect to the FTP Server: " & NewLocation)
+                    hFtpSession = ftp.Connect(hInternetSession, NewLocation, 21, userid, pass, 1, 0, 0)
+                    If hFtpSession = 0 Then Throw New Exception("Could Not Connect to the FTP Server: " & NewLocation)
 
                     ' The local file's name, without its folder, is the remote name. CInt turns
                     ' True into -1 and False into 0.
-                    Success = CInt(ftp.PutFile(intHFTP, file, IO.Path.GetFileName(file), 0, 0))
+                    Success = CInt(ftp.PutFile(hFtpSession, file, IO.Path.GetFileName(file), 0, 0))
                     If Success = 0 Then Throw New Exception("Could Not Upload the File: " & file)
 
                 Catch ex As Exception
@@ -102,7 +102,7 @@ Public Class Main
 
                 ' Kept after the Try so the session handle is released whether or not the upload
                 ' throws.
-                ftp.CloseConnection(intInternet)
+                ftp.CloseConnection(hInternetSession)
 
 
             End If
