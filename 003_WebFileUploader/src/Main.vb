@@ -22,7 +22,7 @@ Public Class Main
     End Sub
 
     Dim FileDirectory As String = ""
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Checking HTTP here fires its CheckedChanged handler, so the user ID and password boxes
         ' start disabled.
         TransferViaHTTP.Checked = True
