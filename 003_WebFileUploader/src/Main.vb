@@ -35,14 +35,14 @@ Public Class Main
     End Sub
 
     Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
-        Dim s As String = txtUploadLocation.Text
+        Dim location As String = txtUploadLocation.Text
         Dim NewLocation As String
         Dim file As String = txtFileName.Text
         Dim responseArray() As Byte
 
 
         '' VALIDATE
-        If Not s = "" And Not file = "" Then
+        If Not location = "" And Not file = "" Then
             ' An empty message removes icons left from an earlier failed attempt.
             ErrorProvider1.SetError(txtFileName, "")
             ErrorProvider2.SetError(txtUploadLocation, "")
@@ -52,7 +52,7 @@ Public Class Main
                 '' POST File via HTTP Protocol
                 Try
 
-                    NewLocation = s
+                    NewLocation = location
                     Using webClient As System.Net.WebClient = New System.Net.WebClient()
 
                         ' UploadFile posts the file as multipart form data and blocks the form until
@@ -69,7 +69,7 @@ Public Class Main
 
             Else
                 '' UPLOAD VIA FTP
-                NewLocation = s.ToUpper
+                NewLocation = location.ToUpper
                 Dim userid As String = txtUserID.Text
                 Dim pass As String = txtPassword.Text
 
@@ -113,7 +113,7 @@ Public Class Main
                 ErrorProvider1.SetError(txtFileName, "File Name Required")
             End If
 
-            If s = "" Then
+            If location = "" Then
                 ErrorProvider2.SetError(txtUploadLocation, "Upload Location Required")
             End If
         End If
