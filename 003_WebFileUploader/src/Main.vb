@@ -127,14 +127,14 @@ Public Class Main
         EnableHTTPTransfer()
     End Sub
 
-    Private Function EnableHTTPTransfer()
+    Private Sub EnableHTTPTransfer()
         txtUserID.Enabled = False
         txtPassword.Enabled = False
-    End Function
+    End Sub
 
-    Private Function EnableFTPTransfer()
+    Private Sub EnableFTPTransfer()
         txtUserID.Enabled = True
         txtPassword.Enabled = True
-    End Function
+    End Sub
 
 End Class
