@@ -6,9 +6,9 @@ public class DBConnection
  public SqlConnection Get()
  { 
  //Test Windows Authentication
- System.Security.Principal.WindowsIdentity u = System.Security.Principal.WindowsIdentity.GetCurrent();
+ System.Security.Principal.WindowsIdentity identity = System.Security.Principal.WindowsIdentity.GetCurrent();
  // Callers must handle null when the Windows identity is not authenticated.
- if (!u.IsAuthenticated) 
+ if (!identity.IsAuthenticated) 
    return null; 
  //Set up connection string
 string source="Initial Catalog=Northwind;Data Source=localhost;Integrated Security=SSPI;";
